@@ -1,6 +1,7 @@
 Public Class Sanjeevini
-    Dim Sanjeevinipfad As String = "C:\Sanjeevini\cards\"
-    Dim MGApfad As String = "C:\Sanjeevini\MGA-Cards\"
+    ' The settings SANJEEVINIPFAD and MGAPFAD point the two folders elsewhere, ending in a slash.
+    Dim Sanjeevinipfad As String = If(Environ("SANJEEVINIPFAD"), "C:\Sanjeevini\cards\")
+    Dim MGApfad As String = If(Environ("MGAPFAD"), "C:\Sanjeevini\MGA-Cards\")
     Dim mga As Boolean = False
     ''' <summary>
     ''' Column layout used below: 0 English text, 1 German text (picked by Kind), 2 code. In SSC and
