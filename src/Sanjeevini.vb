@@ -373,6 +373,9 @@ Public Class Sanjeevini
             End If
 
             Button1.Select()
+            ' Under Mono a change of focus keeps the capture, so it is released for the mouse up
+            ' over TextBox1.
+            ListBox1.Capture = False
             Me.Cursor = Cursors.Hand
 
             dragdropelement = ListBox1.SelectedItem.ToString()
