@@ -670,6 +670,9 @@ Public Class Sanjeevini
 
                 If Alltreatments(x) <> Alltreatments(y) Then
                     dummy5(y) = Alltreatments(y)
+                Else
+                    ' From the second pass on dummy5 is Alltreatments itself, so a repeat is cleared.
+                    dummy5(y) = Nothing
                 End If
 
             Next

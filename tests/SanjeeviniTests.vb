@@ -25,4 +25,12 @@ Public Class SanjeeviniTests
             Assert.Equal("SSC01 - Cold", f.ListBox1.Items(0))
         End Using
     End Sub
+
+    <Fact>
+    Sub Expansion_keeps_each_card_once_and_drops_unknown_codes()
+        Using f As New Sanjeevini
+            Dim x = f.Get_Treatments(f.Remove_SSC(f.Get_Treatments({"BPS001", "BPS002", "SSC77", "BPS002", "BPS001"})))
+            Assert.Equal({"BPS001", "BPS002", Nothing}, {x(0), x(1), x(2)})
+        End Using
+    End Sub
 End Class
