@@ -622,8 +622,9 @@ Public Class Sanjeevini
         y = 0
         z = 4
 
-        For x = 1 To UBound(SSC)
-            If SSCval = SSC(x, 2) Then
+        ' SSCcomb has more rows than SSC, so the loop runs over SSCcomb and SSC is read in its rows.
+        For x = 1 To UBound(SSCcomb)
+            If x <= UBound(SSC) AndAlso SSCval = SSC(x, 2) Then
 
                 Do Until SSC(x, z) = ""
                     output(y) = SSC(x, z)
@@ -722,6 +723,8 @@ Public Class Sanjeevini
     Private Sub pb_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles PictureBox6.DragDrop
 
         Try
+            ' The image shown before is released once the new one is in, so its file is no longer locked.
+            Dim previous As Image = PictureBox6.Image
             If (CType(sender, PictureBox).Name = "area1") Then
                 ' Only the first dropped file is used. Image.FromFile keeps the file locked while
                 ' the image is in use. A non-image file ends in the message below.
@@ -731,6 +734,7 @@ Public Class Sanjeevini
                 PictureBox6.Image = Image.FromFile((e.Data.GetData(DataFormats.FileDrop).GetValue(0).ToString()))
                 PictureBox6.Refresh()
             End If
+            If previous IsNot Nothing Then previous.Dispose()
         Catch ex As Exception
             MessageBox.Show("Error Doing Drag/Drop")
         End Try

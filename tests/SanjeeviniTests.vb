@@ -238,6 +238,10 @@ Public Class SanjeeviniTests
         Using f As New Sanjeevini
             Dim x = f.Get_Treatments(f.Remove_SSC(f.Get_Treatments({"BPS001", "BPS002", "SSC77", "BPS002", "BPS001"})))
             Assert.Equal({"BPS001", "BPS002", Nothing}, {x(0), x(1), x(2)})
+            ' A combination in a row past the last row of SSC is found too.
+            Dim comb As String(,) = GetType(Sanjeevini).GetField("SSCcomb", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)
+            comb(150, 2) = "SSC150" : comb(150, 4) = "DS003"
+            Assert.Equal("DS003", f.Get_Treatments({"SSC150"})(0))
         End Using
     End Sub
 End Class
