@@ -29,7 +29,6 @@ Public Class Sanjeevini
 
         Dim i As Integer
         Dim y As Integer
-        Dim Kind As Integer
         Dim file As String
         Dim linesarray(100) As String
 
@@ -98,13 +97,6 @@ Public Class Sanjeevini
 
         Loop
         FileClose(1)
-
-        i = 1
-        If language = "deutsch" Then
-            Kind = 1
-        Else
-            Kind = 0
-        End If
 
 
     End Sub
@@ -618,7 +610,6 @@ Public Class Sanjeevini
         Dim output As String()
         ReDim output(100)
 
-        x = 1
         y = 0
         z = 4
 
@@ -657,12 +648,7 @@ Public Class Sanjeevini
 
         Dim y As Integer
         Dim x As Integer
-        Dim z As Integer
-        Dim dummy2(1000) As String
-        Dim dummy4 As Object
         Dim dummy5(1000) As String
-
-        z = 0
 
         x = 0
         Do
@@ -709,7 +695,6 @@ Public Class Sanjeevini
 
     Private Sub PictureBox3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox3.Click
 
-        Dim x = System.Globalization.CultureInfo.CurrentCulture.TwoLetterISOLanguageName
         language = "deutsch"
         set_language()
 
@@ -728,10 +713,10 @@ Public Class Sanjeevini
             If (CType(sender, PictureBox).Name = "area1") Then
                 ' Only the first dropped file is used. Image.FromFile keeps the file locked while
                 ' the image is in use. A non-image file ends in the message below.
-                PictureBox6.Image = Image.FromFile((e.Data.GetData(DataFormats.FileDrop).GetValue(0).ToString()))
+                PictureBox6.Image = Image.FromFile(e.Data.GetData(DataFormats.FileDrop).GetValue(0).ToString())
                 PictureBox6.Refresh()
             Else
-                PictureBox6.Image = Image.FromFile((e.Data.GetData(DataFormats.FileDrop).GetValue(0).ToString()))
+                PictureBox6.Image = Image.FromFile(e.Data.GetData(DataFormats.FileDrop).GetValue(0).ToString())
                 PictureBox6.Refresh()
             End If
             If previous IsNot Nothing Then previous.Dispose()
@@ -766,7 +751,7 @@ Public Class Sanjeevini
             ' in both languages. A missing file or missing handler throws and shows the message.
             System.Diagnostics.Process.Start(Sanjeevinipfad & "Sanjeevini_en.pdf")
         Catch
-            Dim x = MsgBox("No Helpfile found / Hilfe-Datei nicht gefunden", MsgBoxStyle.Exclamation, "Error")
+            MsgBox("No Helpfile found / Hilfe-Datei nicht gefunden", MsgBoxStyle.Exclamation, "Error")
         End Try
 
     End Sub
