@@ -378,7 +378,7 @@ Public Class Sanjeevini
         End Try
     End Sub
 
-    Private Sub listbox1_mausüber(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.MouseUp, ListBox1.MouseUp, Button3.MouseUp, Button2.MouseUp, Button8.MouseUp, Button7.MouseUp, Button5.MouseUp, Button4.MouseUp, Button6.MouseUp, Button1.MouseUp
+    Private Sub listbox1_mausup(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.MouseUp, ListBox1.MouseUp, Button3.MouseUp, Button2.MouseUp, Button8.MouseUp, Button7.MouseUp, Button5.MouseUp, Button4.MouseUp, Button6.MouseUp, Button1.MouseUp
         ListBox1.Select()
         Me.Cursor = Cursors.Arrow
     End Sub
@@ -566,8 +566,8 @@ Public Class Sanjeevini
         Dim y As Integer
         Dim x As Integer
         Dim z As Integer
-        Dim dummy As Object
-        Dim dummy2(1000) As String
+        Dim components As Object
+        Dim treatments(1000) As String
 
         z = 0
 
@@ -577,11 +577,11 @@ Public Class Sanjeevini
 
                 If Mid(Alltreatments(x), 1, 3) = "SSC" Then
 
-                    dummy = Get_SSC(Alltreatments(x))
+                    components = Get_SSC(Alltreatments(x))
                     y = 0
 
-                    Do Until dummy(y) = ""
-                        dummy2(z) = dummy(y)
+                    Do Until components(y) = ""
+                        treatments(z) = components(y)
                         y = y + 1
                         z = z + 1
                     Loop
@@ -589,14 +589,14 @@ Public Class Sanjeevini
                 End If
 
                 If Mid(Alltreatments(x), 1, 2) = "BP" Or Mid(Alltreatments(x), 1, 2) = "DS" Then
-                    dummy2(z) = Alltreatments(x)
+                    treatments(z) = Alltreatments(x)
                     z = z + 1
                 End If
 
             End If
         Next x
 
-        Return dummy2
+        Return treatments
     End Function
 
     ''' <summary>
@@ -648,23 +648,23 @@ Public Class Sanjeevini
 
         Dim y As Integer
         Dim x As Integer
-        Dim dummy5(1000) As String
+        Dim withoutrepeats(1000) As String
 
         x = 0
         Do
-            dummy5(x) = Alltreatments(x)
+            withoutrepeats(x) = Alltreatments(x)
             For y = x + 1 To 1000
 
                 If Alltreatments(x) <> Alltreatments(y) Then
-                    dummy5(y) = Alltreatments(y)
+                    withoutrepeats(y) = Alltreatments(y)
                 Else
-                    ' From the second pass on dummy5 is Alltreatments itself, so a repeat is cleared.
-                    dummy5(y) = Nothing
+                    ' From the second pass on withoutrepeats is Alltreatments itself, so a repeat is cleared.
+                    withoutrepeats(y) = Nothing
                 End If
 
             Next
 
-            Alltreatments = dummy5
+            Alltreatments = withoutrepeats
 
             x = x + 1
         Loop Until x > 1000
